@@ -13,7 +13,7 @@ Class cl_Datei
         Dim bufferstring As String = ""
         ' XML Dokument einlesen und das DocumentElement abrufen
         Dim xmlDoc As New Xml.XmlDocument
-        xmlDoc.Load(Path.GetDirectoryName([Assembly].GetExecutingAssembly().GetName().CodeBase) & "\Einstellungen.xml")
+        xmlDoc.Load(Path.GetDirectoryName([Assembly].GetExecutingAssembly().Location) & "\Einstellungen.xml")
         Dim root As Xml.XmlElement = xmlDoc.DocumentElement
         ' gefragten Wert auslesen
         intAnfangsTagAnfang = InStr(root.InnerXml, Anfang)
@@ -38,7 +38,7 @@ Class cl_Datei
         intEndsTagAnfang = 0
         ' XML Dokument einlesen und das DocumentElement abrufen
         Dim xmlDoc As New Xml.XmlDocument
-        xmlDoc.Load(Path.GetDirectoryName([Assembly].GetExecutingAssembly().GetName().CodeBase) & "\Einstellungen.xml")
+        xmlDoc.Load(Path.GetDirectoryName([Assembly].GetExecutingAssembly().Location) & "\Einstellungen.xml")
         Dim root As Xml.XmlElement = xmlDoc.DocumentElement
         intAnfangsTagAnfang = InStr(root.InnerXml, Anfang)
         intEndsTagAnfang = InStr(root.InnerXml, Ende)
@@ -54,7 +54,7 @@ Class cl_Datei
         root.InnerXml = strNew
 
         Try
-            xmlDoc.Save(Path.GetDirectoryName([Assembly].GetExecutingAssembly().GetName().CodeBase) & "\Einstellungen.xml")
+            xmlDoc.Save(Path.GetDirectoryName([Assembly].GetExecutingAssembly().Location) & "\Einstellungen.xml")
             Return True
         Catch ex As Exception
             Return False

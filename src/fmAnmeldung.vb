@@ -64,7 +64,7 @@ Public Class fmAnmeldung
 
     End Sub
 
-    Private Sub fmAnmeldung_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub fmAnmeldung_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 
         Me.txtPasswort.Text = ""
 
@@ -143,7 +143,7 @@ Public Class fmAnmeldung
         Dim strExportPfad As String
         Dim strDatei As String
 
-        strExportPfad = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase) & "\Einstellungen.xml"
+        strExportPfad = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location)
         strDatei = strExportPfad & "\Export.csv"
 
         If System.IO.File.Exists(strDatei) Then
