@@ -9,11 +9,11 @@ Public Class fmArtikel
     Dim dtArtikelEigen As New DataTable
     Dim dtArtikelSpeichern As New DataTable
 
-    Dim strPfad As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase)
+    Dim strPfad As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
     Dim strFile As String = strPfad + "\Export.csv"
     Dim FileWriter As StreamWriter
 
-    Private Sub fmArtikel_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub fmArtikel_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Dim strMandant As Integer
         Dim intZeit As Integer = 0
         Try
@@ -84,6 +84,7 @@ Public Class fmArtikel
 
     Private Sub HoleDaten(ByVal strEANNummer As String)
         Try
+            dtArtikelEigen = New DataTable
             strEANNummer = strEANNummer.Replace("'", "''")
             If cl_Datei.LeseXML("sql") = "mysql" Then
                 strEANNummer = strEANNummer.Replace("\", "\\")
@@ -111,11 +112,16 @@ Public Class fmArtikel
             lblBestellt.Text = dtArtikel.Rows(0).Item(7).ToString
             lblReserviert.Text = dtArtikel.Rows(0).Item(6).ToString
             lblMaximalbestand.Text = dtArtikel.Rows(0).Item(8).ToString
-            If dtArtikel.Rows.Count = 0 Then
+            If dtArtikelEigen.Rows.Count > 0 Then
                 lblEigen1.Text = dtArtikelEigen.Rows(0).Item(1).ToString
                 lblEigen2.Text = dtArtikelEigen.Rows(0).Item(2).ToString
                 lblEigen3.Text = dtArtikelEigen.Rows(0).Item(3).ToString
                 lblEigen4.Text = dtArtikelEigen.Rows(0).Item(4).ToString
+            Else
+                lblEigen1.Text = ""
+                lblEigen2.Text = ""
+                lblEigen3.Text = ""
+                lblEigen4.Text = ""
             End If
         Catch ex As Exception
             lblArtikelnummer.Text = "- - - - -"
@@ -256,7 +262,7 @@ Public Class fmArtikel
         If strLabel <> "" Then
             cl_Datei.SchreibeXML("Eingabebox1", strLabel)
         End If
-        Me.Focus()
+        fmArtikel_GotFocus(sender, e)
     End Sub
 
     Private Sub btnEingabe2Aendern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEingabe2Aendern.Click
@@ -265,7 +271,7 @@ Public Class fmArtikel
         If strLabel <> "" Then
             cl_Datei.SchreibeXML("Eingabebox2", strLabel)
         End If
-        Me.Focus()
+        fmArtikel_GotFocus(sender, e)
     End Sub
 
     Private Sub btnEingabe3Aendern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEingabe3Aendern.Click
@@ -274,7 +280,7 @@ Public Class fmArtikel
         If strLabel <> "" Then
             cl_Datei.SchreibeXML("Eingabebox3", strLabel)
         End If
-        Me.Focus()
+        fmArtikel_GotFocus(sender, e)
     End Sub
 
     Private Sub btnSpeichern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpeichern.Click
