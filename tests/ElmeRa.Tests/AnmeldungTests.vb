@@ -3,9 +3,7 @@ Public Class AnmeldungTests
     Public Sub Listet_Benutzer_des_Mandanten_und_waehlt_letzten_vor()
         Umgebung.Lauf(
             Sub(u)
-                Dim fm = u.Forms.fmAnmeldung
-                fm.Show()
-                Umgebung.Warte(Function() fm.cbAnmeldename.Items.Count > 0)
+                Dim fm = u.ZeigeAnmeldung()
                 Assert.Equal({"meier", "schulz"}, fm.cbAnmeldename.Items.Cast(Of String)())
                 Assert.Equal("schulz", fm.cbAnmeldename.SelectedItem)
             End Sub, "letzterBenutzer=schulz")
@@ -15,13 +13,8 @@ Public Class AnmeldungTests
     Public Sub Anmeldung_mit_Name_und_Passwort()
         Umgebung.Lauf(
             Sub(u)
-                Dim fm = u.Forms.fmAnmeldung
-                fm.Show()
-                Umgebung.Warte(Function() fm.cbAnmeldename.Items.Count > 0)
-                fm.cbAnmeldename.SelectedItem = "meier"
-                fm.txtPasswort.Text = "geheim"
-                fm.btAnmelden.PerformClick()
-                Assert.True(fm.boAngemeldet)
+                u.Anmelden("meier", "geheim")
+                Assert.True(u.Forms.fmAnmeldung.boAngemeldet)
                 Assert.True(u.Forms.fmArtikel.Visible)
                 Assert.Equal("meier", Umgebung.Einstellung("letzterBenutzer"))
             End Sub)
@@ -31,18 +24,11 @@ Public Class AnmeldungTests
     Public Sub Falsches_Passwort_und_kein_Benutzer_melden_nicht_an()
         Umgebung.Lauf(
             Sub(u)
-                Dim fm = u.Forms.fmAnmeldung
-                fm.Show()
-                Umgebung.Warte(Function() fm.cbAnmeldename.Items.Count > 0)
-                fm.cbAnmeldename.SelectedItem = "meier"
-                fm.txtPasswort.Text = "lager"
-                fm.btAnmelden.PerformClick()
+                u.Anmelden("meier", "lager")
                 Assert.Equal("Falsche Eingabe!", u.Meldungen.Last())
-                fm.cbAnmeldename.SelectedItem = Nothing
-                fm.txtPasswort.Text = "geheim"
-                fm.btAnmelden.PerformClick()
+                u.Anmelden(Nothing, "geheim")
                 Assert.Equal("Falsche Eingabe!", u.Meldungen.Last())
-                Assert.False(fm.boAngemeldet)
+                Assert.False(u.Forms.fmAnmeldung.boAngemeldet)
                 Assert.Equal("", Umgebung.Einstellung("letzterBenutzer"))
             End Sub)
     End Sub
@@ -51,9 +37,7 @@ Public Class AnmeldungTests
     Public Sub Anmeldung_per_Ausweis()
         Umgebung.Lauf(
             Sub(u)
-                Dim fm = u.Forms.fmAnmeldung
-                fm.Show()
-                Umgebung.Warte(Function() fm.cbAnmeldename.Items.Count > 0)
+                Dim fm = u.ZeigeAnmeldung()
                 fm.txtPasswort.Text = "LOGIN0USERID2"
                 Umgebung.DrueckeEnter(fm.txtPasswort)
                 Assert.True(fm.boAngemeldet)

@@ -1,13 +1,4 @@
 Public Class ExportTests
-    Private Shared Sub Anmelden(ByVal u As Umgebung)
-        Dim fm = u.Forms.fmAnmeldung
-        fm.Show()
-        Umgebung.Warte(Function() fm.cbAnmeldename.Items.Count > 0)
-        fm.cbAnmeldename.SelectedItem = "meier"
-        fm.txtPasswort.Text = "geheim"
-        fm.btAnmelden.PerformClick()
-    End Sub
-
     Private Shared Sub Erfasse(ByVal u As Umgebung, ByVal Scan As String)
         u.Forms.fmArtikel.txtEANNummer.Text = Scan
         u.Forms.fmArtikel.txtEingabe1.Text = "1"
@@ -19,7 +10,7 @@ Public Class ExportTests
         Umgebung.Lauf(
             Sub(u)
                 IO.File.WriteAllText(IO.Path.Combine(Umgebung.Ordner, "Export.csv"), "alt;1;;;" & vbCrLf)
-                Anmelden(u)
+                u.Anmelden("meier", "geheim")
                 Assert.Null(Umgebung.Export())
                 Erfasse(u, "A-100")
                 Erfasse(u, "A-200")
@@ -36,7 +27,7 @@ Public Class ExportTests
                 u.Forms.fmStart.boDemo = False
                 IO.File.WriteAllText(IO.Path.Combine(Umgebung.Ordner, "Export.csv"), "alt;1;;;" & vbCrLf)
                 u.Antworten.Enqueue(Antwort)
-                Anmelden(u)
+                u.Anmelden("meier", "geheim")
                 Assert.Equal("Möchten Sie die letzte Bearbeitung fortsetzen?", u.Meldungen.Single())
                 Erfasse(u, "A-100")
                 Erfasse(u, "A-200")

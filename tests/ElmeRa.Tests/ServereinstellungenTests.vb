@@ -1,11 +1,15 @@
 Public Class ServereinstellungenTests
+    Private Shared Function Zeige(ByVal u As Umgebung) As ElmeRa.fmServereinstellungen
+        u.Forms.fmServereinstellungen.Show()
+        Umgebung.Warte(Function() u.Forms.fmServereinstellungen.rbMySQL.Checked)
+        Return u.Forms.fmServereinstellungen
+    End Function
+
     <Fact>
     Public Sub Zeigt_gespeicherte_Werte_und_speichert_MySQL()
         Umgebung.Lauf(
             Sub(u)
-                Dim fm = u.Forms.fmServereinstellungen
-                fm.Show()
-                Umgebung.Warte(Function() fm.rbMySQL.Checked)
+                Dim fm = Zeige(u)
                 Assert.Equal({"localhost", "elmera", "elmera", "elmera"}, {fm.txtServername.Text, fm.txtDatenbankname.Text, fm.txtBenutzername.Text, fm.txtPasswort.Text})
                 fm.txtDatenbankname.Text = "lager"
                 fm.txtBenutzername.Text = "erfasser"
@@ -22,9 +26,7 @@ Public Class ServereinstellungenTests
     Public Sub Speichert_MSSQL_und_meldet_fehlenden_Servertyp()
         Umgebung.Lauf(
             Sub(u)
-                Dim fm = u.Forms.fmServereinstellungen
-                fm.Show()
-                Umgebung.Warte(Function() fm.rbMySQL.Checked)
+                Dim fm = Zeige(u)
                 fm.rbMSSQL.Checked = True
                 fm.btnSpeichern.PerformClick()
                 Assert.Equal("Server=localhost;Database=elmera;User ID=elmera;Password=elmera;Trusted_Connection=False;", Umgebung.Einstellung("connString"))
@@ -43,9 +45,7 @@ Public Class ServereinstellungenTests
     Public Sub Testverbindung_erreicht_Datenbank_und_meldet_falsches_Passwort()
         Umgebung.Lauf(
             Sub(u)
-                Dim fm = u.Forms.fmServereinstellungen
-                fm.Show()
-                Umgebung.Warte(Function() fm.rbMySQL.Checked)
+                Dim fm = Zeige(u)
                 fm.txtDatenbankname.Text = u.Datenbank
                 fm.btnTestverbindung.PerformClick()
                 Assert.Equal("Testverbindung erfolgreich!", u.Meldungen.Last())

@@ -83,6 +83,20 @@ Friend Class Umgebung
         Next
     End Sub
 
+    Public Function ZeigeAnmeldung() As ElmeRa.fmAnmeldung
+        Dim fm = Forms.fmAnmeldung
+        fm.Show()
+        Warte(Function() fm.cbAnmeldename.Items.Count > 0)
+        Return fm
+    End Function
+
+    Public Sub Anmelden(ByVal Name As String, ByVal Passwort As String)
+        Dim fm = ZeigeAnmeldung()
+        fm.cbAnmeldename.SelectedItem = Name
+        fm.txtPasswort.Text = Passwort
+        fm.btAnmelden.PerformClick()
+    End Sub
+
     Public Shared Sub Warte(ByVal Bedingung As Func(Of Boolean))
         Dim Ende As Date = Date.Now.AddSeconds(15)
         Do Until Bedingung()
