@@ -4,7 +4,11 @@ Public Class fmStart
     Public boDemo As Boolean = True
 
     Private Sub btnAnmeldung_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnmeldung.Click
-        fmAnmeldung.Show()
+        If fmAnmeldung.boAngemeldet = True Then
+            fmArtikel.Show()
+        Else
+            fmAnmeldung.Show()
+        End If
     End Sub
 
     Private Sub btnServereinstellungen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnServereinstellungen.Click

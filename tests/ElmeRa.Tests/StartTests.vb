@@ -18,4 +18,19 @@ Public Class StartTests
                 Assert.True(fmStart.Visible)
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Anmeldung_nach_Zurueck_zeigt_wieder_die_Erfassung()
+        Umgebung.Lauf(
+            Sub(u)
+                Dim fmStart = u.Forms.fmStart
+                fmStart.Show()
+                u.Anmelden("meier", "geheim")
+                u.Forms.fmArtikel.btnSchliessen.PerformClick()
+                Assert.False(u.Forms.fmArtikel.Visible)
+                fmStart.btnAnmeldung.PerformClick()
+                Assert.True(u.Forms.fmArtikel.Visible)
+                Assert.False(u.Forms.fmAnmeldung.Visible)
+            End Sub)
+    End Sub
 End Class
