@@ -50,7 +50,16 @@ Public Class fmAnmeldung
                 strCode = PruefeBarcode(Me.txtPasswort.Text.ToLower).Split(";")
 
                 'Anmeldename holen.
-                Me.cl_Datei.SchreibeXML("letzterBenutzer", Me.cl_Datenbank.GetDataSet("SELECT Anmeldename FROM Mitarbeiter WHERE Mandant = " & Me.cl_Datei.LeseXML("Mandant") & " AND Mitarbeiter = '" & strCode(1).Replace("\", "\\").Replace("'", "''") & "' AND Art < 200;").Tables(0).Rows(0).Item(0).ToString)
+                Dim dtMitarbeiter As DataTable = Me.cl_Datenbank.GetDataSet("SELECT Anmeldename FROM Mitarbeiter WHERE Mandant = " & Me.cl_Datei.LeseXML("Mandant") & " AND Mitarbeiter = '" & strCode(1).Replace("\", "\\").Replace("'", "''") & "' AND Art < 200;").Tables(0)
+
+                If dtMitarbeiter.Rows.Count = 0 Then
+                    'Kein Mitarbeiter zum Ausweis
+                    boAngemeldet = False
+                    MessageBox.Show("Falsche Eingabe!", "Anmeldung", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+                    Exit Sub
+                End If
+
+                Me.cl_Datei.SchreibeXML("letzterBenutzer", dtMitarbeiter.Rows(0).Item(0).ToString)
 
                 boAngemeldet = True
 
@@ -106,9 +115,7 @@ Public Class fmAnmeldung
         Dim strCode() As String = New String(2) {}
         Dim strAnmeldename As String
 
-        strBarcode = strBarcode.Replace("00", "")
-
-        strCode = strBarcode.Split("0")
+        strCode = strBarcode.Split(New String() {"userid"}, 2, StringSplitOptions.None)
 
         strAnmeldename = strCode(0).Replace("00", "")
 

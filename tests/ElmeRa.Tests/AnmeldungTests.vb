@@ -38,11 +38,33 @@ Public Class AnmeldungTests
         Umgebung.Lauf(
             Sub(u)
                 Dim fm = u.ZeigeAnmeldung()
-                fm.txtPasswort.Text = "LOGIN0USERID2"
-                Umgebung.DrueckeEnter(fm.txtPasswort)
+                Dim Ausweis As Action(Of String) =
+                    Sub(Code)
+                        fm.txtPasswort.Text = Code
+                        Umgebung.DrueckeEnter(fm.txtPasswort)
+                    End Sub
+                Ausweis("LOGIN0USERID5")
+                Assert.False(fm.boAngemeldet)
+                Assert.Equal("Falsche Eingabe!", u.Meldungen.Single())
+                Ausweis("LOGIN0USERID2")
                 Assert.True(fm.boAngemeldet)
                 Assert.True(u.Forms.fmArtikel.Visible)
                 Assert.Equal("schulz", Umgebung.Einstellung("letzterBenutzer"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Ausweis_ohne_Trenn_Null_und_mit_Nullen_im_Code()
+        Umgebung.Lauf(
+            Sub(u)
+                Call New ElmeRa.cl_Datenbank().SQLCommando("UPDATE Mitarbeiter SET Mitarbeiter = 100 WHERE Anmeldename = 'schulz';")
+                Dim fm = u.ZeigeAnmeldung()
+                fm.txtPasswort.Text = "LOGIN0USERID100"
+                Umgebung.DrueckeEnter(fm.txtPasswort)
+                Assert.Equal("schulz", Umgebung.Einstellung("letzterBenutzer"))
+                fm.txtPasswort.Text = "LOGINUSERID1"
+                Umgebung.DrueckeEnter(fm.txtPasswort)
+                Assert.Equal("meier", Umgebung.Einstellung("letzterBenutzer"))
             End Sub)
     End Sub
 End Class
