@@ -23,7 +23,7 @@ Class cl_Datei
         For x = intWertAnfang To intWertEnde
             bufferstring = bufferstring & root.InnerXml.Chars(x)
         Next
-        Return bufferstring
+        Return System.Net.WebUtility.HtmlDecode(bufferstring)
     End Function
     Public Function SchreibeXML(ByVal strElement As String, ByVal strWert As String) As Boolean
         Dim x As Integer = 0
@@ -50,7 +50,7 @@ Class cl_Datei
         For x = intEndsTagAnfang - 1 To root.InnerXml.Length - 1
             strEnde = strEnde & root.InnerXml.Chars(x)
         Next
-        strNew = strAnfang & strWert & strEnde
+        strNew = strAnfang & System.Security.SecurityElement.Escape(strWert) & strEnde
         root.InnerXml = strNew
 
         Try

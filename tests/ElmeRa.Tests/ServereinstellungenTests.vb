@@ -13,11 +13,11 @@ Public Class ServereinstellungenTests
                 Assert.Equal({"localhost", "elmera", "elmera", "elmera"}, {fm.txtServername.Text, fm.txtDatenbankname.Text, fm.txtBenutzername.Text, fm.txtPasswort.Text})
                 fm.txtDatenbankname.Text = "lager"
                 fm.txtBenutzername.Text = "erfasser"
-                fm.txtPasswort.Text = "pw"
+                fm.txtPasswort.Text = "p&w"
                 fm.btnSpeichern.PerformClick()
                 Assert.False(fm.Visible)
-                Assert.Equal("Server=localhost;Database=lager;Uid=erfasser;Pwd=pw;", Umgebung.Einstellung("connString"))
-                Assert.Equal({"localhost", "lager", "erfasser", "pw", "mysql"},
+                Assert.Equal("Server=localhost;Database=lager;Uid=erfasser;Pwd=p&w;", Umgebung.Einstellung("connString"))
+                Assert.Equal({"localhost", "lager", "erfasser", "p&w", "mysql"},
                              {"Server", "Datenbank", "Benutzer", "Passwort", "sql"}.Select(AddressOf Umgebung.Einstellung))
             End Sub)
     End Sub
