@@ -71,7 +71,7 @@ Public Class fmServereinstellungen
     ''' <summary>
     ''' XML-Datei auslesen
     ''' </summary>
-    Private Sub fmServereinstellungen_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub fmServereinstellungen_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
         Try
             txtServername.Text = cl_Datei.LeseXML("Server")
             txtDatenbankname.Text = cl_Datei.LeseXML("Datenbank")

@@ -14,6 +14,10 @@ Public Class ServereinstellungenTests
                 fm.txtDatenbankname.Text = "lager"
                 fm.txtBenutzername.Text = "erfasser"
                 fm.txtPasswort.Text = "p&w"
+                u.Forms.fmStart.Show()
+                Umgebung.Warte(Function() Form.ActiveForm Is u.Forms.fmStart)
+                fm.Activate()
+                Umgebung.Warte(Function() Form.ActiveForm Is fm)
                 fm.btnSpeichern.PerformClick()
                 Assert.False(fm.Visible)
                 Assert.Equal("Server=localhost;Database=lager;Uid=erfasser;Pwd=p&w;", Umgebung.Einstellung("connString"))
