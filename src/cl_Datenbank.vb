@@ -51,14 +51,15 @@ Class cl_Datenbank
         'MY SQL
         If cl_Datei.LeseXML("sql") = "mysql" Then
             Try
-                Dim connection As MySqlConnection = New MySqlConnection(strConnString)
-                Dim command As MySqlCommand = New MySqlCommand(strCommando, connection)
-                Dim adapter As MySqlDataAdapter = New MySqlDataAdapter(command)
-                command.Connection.Open()
-                command.Connection.Close()
-                command.Connection.Open()
-                command.ExecuteNonQuery()
-                command.Connection.Close()
+                Using connection As MySqlConnection = New MySqlConnection(strConnString)
+                    Dim command As MySqlCommand = New MySqlCommand(strCommando, connection)
+                    Dim adapter As MySqlDataAdapter = New MySqlDataAdapter(command)
+                    command.Connection.Open()
+                    command.Connection.Close()
+                    command.Connection.Open()
+                    command.ExecuteNonQuery()
+                    command.Connection.Close()
+                End Using
                 Return True
             Catch ex As Exception
                 MsgBox("SQLCommando" & ex.Message & vbCr & If(ex.InnerException Is Nothing, "", ex.InnerException.Message))
@@ -67,12 +68,13 @@ Class cl_Datenbank
             'MS SQL SERVER
         ElseIf cl_Datei.LeseXML("sql") = "mssql" Then
             Try
-                Dim connection As SqlClient.SqlConnection = New SqlClient.SqlConnection(strConnString)
-                Dim command As SqlClient.SqlCommand = New SqlClient.SqlCommand(strCommando, connection)
-                Dim adapter As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(command)
-                command.Connection.Open()
-                command.ExecuteNonQuery()
-                command.Connection.Close()
+                Using connection As SqlClient.SqlConnection = New SqlClient.SqlConnection(strConnString)
+                    Dim command As SqlClient.SqlCommand = New SqlClient.SqlCommand(strCommando, connection)
+                    Dim adapter As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(command)
+                    command.Connection.Open()
+                    command.ExecuteNonQuery()
+                    command.Connection.Close()
+                End Using
                 Return True
             Catch ex As Exception
                 MsgBox("SQLCommando" & ex.Message & vbCr & If(ex.InnerException Is Nothing, "", ex.InnerException.Message))

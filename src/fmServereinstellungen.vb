@@ -93,6 +93,7 @@ Public Class fmServereinstellungen
     Private Sub btnTestverbindung_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestverbindung.Click
         If SpeichereVerbindung(txtServername.Text, txtDatenbankname.Text, txtBenutzername.Text, txtPasswort.Text, ErmittleServertyp()) = False Then
             MsgBox("Speichern fehlgeschlagen!" & vbCr & "Ein Fehlerprotokoll wurde erstellt.", MsgBoxStyle.Critical, "Fehler")
+            Exit Sub
         End If
         If cl_Datenbank.SQLConnection(cl_Datei.LeseXML("connString"), ErmittleServertyp()) = False Then
             MsgBox("Keine Verbindung zur Datenbank!", MsgBoxStyle.Exclamation)
