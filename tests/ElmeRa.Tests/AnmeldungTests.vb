@@ -50,21 +50,11 @@ Public Class AnmeldungTests
                 Assert.True(fm.boAngemeldet)
                 Assert.True(u.Forms.fmArtikel.Visible)
                 Assert.Equal("schulz", Umgebung.Einstellung("letzterBenutzer"))
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub Ausweis_ohne_Trenn_Null_und_mit_Nullen_im_Code()
-        Umgebung.Lauf(
-            Sub(u)
-                Call New ElmeRa.cl_Datenbank().SQLCommando("UPDATE Mitarbeiter SET Mitarbeiter = 100 WHERE Anmeldename = 'schulz';")
-                Dim fm = u.ZeigeAnmeldung()
-                fm.txtPasswort.Text = "LOGIN0USERID100"
-                Umgebung.DrueckeEnter(fm.txtPasswort)
-                Assert.Equal("schulz", Umgebung.Einstellung("letzterBenutzer"))
-                fm.txtPasswort.Text = "LOGINUSERID1"
-                Umgebung.DrueckeEnter(fm.txtPasswort)
+                Ausweis("LOGINUSERID1")
                 Assert.Equal("meier", Umgebung.Einstellung("letzterBenutzer"))
+                Call New ElmeRa.cl_Datenbank().SQLCommando("UPDATE Mitarbeiter SET Mitarbeiter = 100 WHERE Anmeldename = 'schulz';")
+                Ausweis("LOGIN0USERID100")
+                Assert.Equal("schulz", Umgebung.Einstellung("letzterBenutzer"))
             End Sub)
     End Sub
 End Class
