@@ -73,7 +73,7 @@ Public Class fmAnmeldung
 
     End Sub
 
-    Private Sub fmAnmeldung_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub fmAnmeldung_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 
         Me.txtPasswort.Text = ""
 

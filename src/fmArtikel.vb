@@ -13,8 +13,8 @@ Public Class fmArtikel
     Dim strFile As String = strPfad + "\Export.csv"
     Dim FileWriter As StreamWriter
 
-    Private Sub fmArtikel_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        Dim strMandant As Integer
+    Private Sub fmArtikel_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        Dim intEingabefelder As Integer
         Dim intZeit As Integer = 0
         Try
             intZeit = CInt(cl_Datei.LeseXML("Zeit"))
@@ -27,8 +27,8 @@ Public Class fmArtikel
 
         tmEingabe.Interval = intZeit
 
-        strMandant = CInt(cl_Datei.LeseXML("Eingabefelder"))
-        If strMandant = 1 Then
+        intEingabefelder = CInt(cl_Datei.LeseXML("Eingabefelder"))
+        If intEingabefelder = 1 Then
             lblEingabe1.Text = cl_Datei.LeseXML("Eingabebox1")
             lblEingabe2.Text = cl_Datei.LeseXML("Eingabebox2")
             lblEingabe3.Text = cl_Datei.LeseXML("Eingabebox3")
@@ -41,7 +41,7 @@ Public Class fmArtikel
             btnEingabe1Aendern.Visible = True
             btnEingabe2Aendern.Visible = False
             btnEingabe3Aendern.Visible = False
-        ElseIf strMandant = 2 Then
+        ElseIf intEingabefelder = 2 Then
             lblEingabe1.Text = cl_Datei.LeseXML("Eingabebox1")
             lblEingabe2.Text = cl_Datei.LeseXML("Eingabebox2")
             lblEingabe3.Text = cl_Datei.LeseXML("Eingabebox3")
@@ -54,7 +54,7 @@ Public Class fmArtikel
             btnEingabe1Aendern.Visible = True
             btnEingabe2Aendern.Visible = True
             btnEingabe3Aendern.Visible = False
-        ElseIf strMandant = 3 Then
+        ElseIf intEingabefelder = 3 Then
             lblEingabe1.Text = cl_Datei.LeseXML("Eingabebox1")
             lblEingabe2.Text = cl_Datei.LeseXML("Eingabebox2")
             lblEingabe3.Text = cl_Datei.LeseXML("Eingabebox3")
@@ -262,7 +262,7 @@ Public Class fmArtikel
         If strLabel <> "" Then
             cl_Datei.SchreibeXML("Eingabebox1", strLabel)
         End If
-        fmArtikel_GotFocus(sender, e)
+        fmArtikel_Activated(sender, e)
     End Sub
 
     Private Sub btnEingabe2Aendern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEingabe2Aendern.Click
@@ -271,7 +271,7 @@ Public Class fmArtikel
         If strLabel <> "" Then
             cl_Datei.SchreibeXML("Eingabebox2", strLabel)
         End If
-        fmArtikel_GotFocus(sender, e)
+        fmArtikel_Activated(sender, e)
     End Sub
 
     Private Sub btnEingabe3Aendern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEingabe3Aendern.Click
@@ -280,7 +280,7 @@ Public Class fmArtikel
         If strLabel <> "" Then
             cl_Datei.SchreibeXML("Eingabebox3", strLabel)
         End If
-        fmArtikel_GotFocus(sender, e)
+        fmArtikel_Activated(sender, e)
     End Sub
 
     Private Sub btnSpeichern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpeichern.Click

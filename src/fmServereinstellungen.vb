@@ -71,7 +71,7 @@ Public Class fmServereinstellungen
     ''' <summary>
     ''' XML-Datei auslesen
     ''' </summary>
-    Private Sub fmServereinstellungen_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+    Private Sub fmServereinstellungen_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
         Try
             txtServername.Text = cl_Datei.LeseXML("Server")
             txtDatenbankname.Text = cl_Datei.LeseXML("Datenbank")
@@ -90,7 +90,7 @@ Public Class fmServereinstellungen
     ''' <summary>
     ''' SQL-Verbindung testen
     ''' </summary>
-    Private Sub btnTestverbindung_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestverbindung.Click
+    Private Sub btnTestverbindung_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestverbindung.Click
         If SpeichereVerbindung(txtServername.Text, txtDatenbankname.Text, txtBenutzername.Text, txtPasswort.Text, ErmittleServertyp()) = False Then
             MsgBox("Speichern fehlgeschlagen!" & vbCr & "Ein Fehlerprotokoll wurde erstellt.", MsgBoxStyle.Critical, "Fehler")
             Exit Sub
