@@ -1,4 +1,3 @@
-Imports System
 Imports CoreLab.MySql
 Class cl_Datenbank
     '====================================================================================
@@ -53,7 +52,6 @@ Class cl_Datenbank
             Try
                 Using connection As MySqlConnection = New MySqlConnection(strConnString)
                     Dim command As MySqlCommand = New MySqlCommand(strCommando, connection)
-                    Dim adapter As MySqlDataAdapter = New MySqlDataAdapter(command)
                     command.Connection.Open()
                     command.Connection.Close()
                     command.Connection.Open()
@@ -70,7 +68,6 @@ Class cl_Datenbank
             Try
                 Using connection As SqlClient.SqlConnection = New SqlClient.SqlConnection(strConnString)
                     Dim command As SqlClient.SqlCommand = New SqlClient.SqlCommand(strCommando, connection)
-                    Dim adapter As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(command)
                     command.Connection.Open()
                     command.ExecuteNonQuery()
                     command.Connection.Close()

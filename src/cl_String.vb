@@ -1,4 +1,3 @@
-Imports CoreLab.MySql
 Class cl_String
     Public Function MSSQLtoMysql(ByVal strCommand As String) As String
         strCommand = strCommand.Replace("ISNULL", "IFNULL")

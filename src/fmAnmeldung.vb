@@ -44,8 +44,7 @@ Public Class fmAnmeldung
             If InStr(Me.txtPasswort.Text.ToLower, "login") > 0 And InStr(Me.txtPasswort.Text.ToLower, "userid") > 0 Then
                 'Anmeldung per Barcode
 
-                Dim strCode() As String = New String(2) {}
-                Dim i As Integer = 0
+                Dim strCode() As String
 
                 strCode = PruefeBarcode(Me.txtPasswort.Text.ToLower).Split(";")
 
@@ -84,7 +83,7 @@ Public Class fmAnmeldung
                 boZeigeAnmeldung = False
 
                 Dim strBenutzer As String = Me.cl_Datei.LeseXML("letzterBenutzer").Trim
-                Dim dsMitarbeiter As New DataSet
+                Dim dsMitarbeiter As DataSet
 
                 dsMitarbeiter = Me.cl_Datenbank.HoleMitarbeiter
 
@@ -112,7 +111,7 @@ Public Class fmAnmeldung
 
     Private Function PruefeBarcode(ByVal strBarcode As String) As String
 
-        Dim strCode() As String = New String(2) {}
+        Dim strCode() As String
         Dim strAnmeldename As String
 
         strCode = strBarcode.Split(New String() {"userid"}, 2, StringSplitOptions.None)

@@ -7,7 +7,6 @@ Public Class fmArtikel
     Dim cl_Datenbank As New cl_Datenbank
     Dim dtArtikel As New DataTable
     Dim dtArtikelEigen As New DataTable
-    Dim dtArtikelSpeichern As New DataTable
 
     Dim strPfad As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
     Dim strFile As String = strPfad + "\Export.csv"
@@ -258,7 +257,7 @@ Public Class fmArtikel
 
     Private Sub btnEingabe1Aendern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEingabe1Aendern.Click
         Dim strLabel As String
-        strLabel = (InputBox("Name für Eingabefeld 1: ", "Bezeichnung ändern"))
+        strLabel = InputBox("Name für Eingabefeld 1: ", "Bezeichnung ändern")
         If strLabel <> "" Then
             cl_Datei.SchreibeXML("Eingabebox1", strLabel)
         End If
@@ -267,7 +266,7 @@ Public Class fmArtikel
 
     Private Sub btnEingabe2Aendern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEingabe2Aendern.Click
         Dim strLabel As String
-        strLabel = (InputBox("Name für Eingabefeld 2: ", "Bezeichnung ändern"))
+        strLabel = InputBox("Name für Eingabefeld 2: ", "Bezeichnung ändern")
         If strLabel <> "" Then
             cl_Datei.SchreibeXML("Eingabebox2", strLabel)
         End If
@@ -276,7 +275,7 @@ Public Class fmArtikel
 
     Private Sub btnEingabe3Aendern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEingabe3Aendern.Click
         Dim strLabel As String
-        strLabel = (InputBox("Name für Eingabefeld 3: ", "Bezeichnung ändern"))
+        strLabel = InputBox("Name für Eingabefeld 3: ", "Bezeichnung ändern")
         If strLabel <> "" Then
             cl_Datei.SchreibeXML("Eingabebox3", strLabel)
         End If

@@ -49,7 +49,6 @@ Public Class fmServereinstellungen
         End If
     End Function
     Private Function ErmittleServertyp() As String
-        Dim Typwahl As String = ""
         If rbMSSQL.Checked = True Then
             Return "mssql"
         ElseIf rbMySQL.Checked = True Then
